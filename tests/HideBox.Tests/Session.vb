@@ -1,0 +1,110 @@
+Imports System.IO
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' One start of HideBox: My.Application runs, as its Main runs it, on a UI thread of its own. The test's
+' steps run on that thread too, where the program's My.Forms default instances live.
+Friend Class Session
+    Implements IDisposable
+
+    Private pump As Control
+    Private ReadOnly program As Thread
+
+    ' A fresh, empty working folder for a test: the program's C:\ paths become file names in it.
+    Shared Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(folder)
+        Environment.CurrentDirectory = folder
+        Return folder
+    End Function
+
+    Sub New()
+        Dim ready As New ManualResetEvent(False)
+        program = New Thread(Sub()
+                                 pump = New Control()
+                                 pump.CreateControl()
+                                 ready.Set()
+                                 My.Application.Run(New String() {})
+                             End Sub)
+        program.IsBackground = True
+        program.SetApartmentState(ApartmentState.STA)
+        program.Start()
+        ready.WaitOne()
+    End Sub
+
+    Function Ui(Of T)(read As Func(Of T)) As T
+        Return CType(pump.Invoke(read), T)
+    End Function
+
+    Sub Ui(act As Action)
+        pump.Invoke(act)
+    End Sub
+
+    ' Clicks without waiting, since the handler may stop in a MsgBox.
+    Sub Click(button As Func(Of Button))
+        pump.BeginInvoke(New Action(Sub() button().PerformClick()))
+    End Sub
+
+    Sub WaitFor(condition As Func(Of Boolean))
+        Dim deadline = DateTime.Now.AddSeconds(60)
+        Do Until Ui(condition)
+            Assert.True(DateTime.Now < deadline, "timed out")
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    ' Closes the MsgBox that is open and returns its text.
+    Function Message() As String
+        Dim text As String = Nothing
+        WaitFor(Function()
+                    For Each box As Form In Application.OpenForms
+                        If box.GetType().Name = "MessageBoxForm" Then
+                            text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
+                            box.Close()
+                            Return True
+                        End If
+                    Next
+                    Return False
+                End Function)
+        Return text
+    End Function
+
+    ' True once the program has closed its main form and ended.
+    Function Ended() As Boolean
+        Return program.Join(10000)
+    End Function
+
+    ' Fills and sends the sign-up window, then waits for the main window it opens.
+    Sub SignUp(password As String)
+        Ui(Sub()
+               My.Forms.Form2.TextBox1.Text = password
+               My.Forms.Form2.TextBox2.Text = password
+           End Sub)
+        Click(Function() My.Forms.Form2.Button1)
+        WaitFor(Function() My.Forms.Form3.Visible)
+    End Sub
+
+    Sub LogIn(password As String)
+        Ui(Sub() My.Forms.Form1.TextBox1.Text = password)
+        Click(Function() My.Forms.Form1.Button1)
+    End Sub
+
+    ' Signs up on a first start, then ends the program from the main window.
+    Shared Sub FirstStart(password As String, Optional inMainWindow As Action(Of Session) = Nothing)
+        Using program As New Session()
+            program.WaitFor(Function() My.Forms.Form2.Visible)
+            program.SignUp(password)
+            If inMainWindow IsNot Nothing Then inMainWindow(program)
+            program.Ui(Sub() My.Forms.Form3.Close())
+            Assert.True(program.Ended())
+        End Using
+    End Sub
+
+    Sub Dispose() Implements IDisposable.Dispose
+        If program.IsAlive Then Ui(Sub() Application.ExitThread())
+        program.Join(10000)
+    End Sub
+End Class
