@@ -28,16 +28,16 @@ Public Class Form3
             folderinfo.Attributes = FileAttributes.Hidden
 
             My.Computer.FileSystem.WriteAllText("C:\Westeros\" & folder & ".txt", TextBox1.Text, False)
-        End If
 
-        ' Only the first name is written without a leading newline, so the file stays one name per
-        ' line, matching the Split in Form3_Load.
-        If Not My.Computer.FileSystem.FileExists("C:\hidebox\items\items.txt") Then
-            Dim itemforfirst As String = My.Computer.FileSystem.GetName(TextBox1.Text)
-            My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", itemforfirst, False)
-        Else
-            Dim itemforlast As String = My.Computer.FileSystem.GetName(TextBox1.Text)
-            My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", vbNewLine & itemforlast, True)
+            ' Only the first name is written without a leading newline, so the file stays one name per
+            ' line, matching the Split in Form3_Load.
+            If Not My.Computer.FileSystem.FileExists("C:\hidebox\items\items.txt") Then
+                Dim itemforfirst As String = My.Computer.FileSystem.GetName(TextBox1.Text)
+                My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", itemforfirst, False)
+            Else
+                Dim itemforlast As String = My.Computer.FileSystem.GetName(TextBox1.Text)
+                My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", vbNewLine & itemforlast, True)
+            End If
         End If
 
     End Sub
@@ -58,9 +58,11 @@ Public Class Form3
         My.Computer.FileSystem.DeleteFile("C:\Westeros\" & ListBox1.SelectedItem.ToString & ".txt")
 
         Dim readallfromitems = My.Computer.FileSystem.ReadAllText("C:\hidebox\items\items.txt")
-        ' Only the name is removed and its line break stays, which leaves blank lines in
-        ' items.txt.
-        Dim rimozionedaliitems = Replace(readallfromitems, ListBox1.SelectedItem.ToString, "")
+        ' Only the selected name's own line goes, with its line break, so the file stays one name
+        ' per line.
+        Dim righe As New List(Of String)(Split(readallfromitems, vbNewLine))
+        righe.Remove(ListBox1.SelectedItem.ToString)
+        Dim rimozionedaliitems = Join(righe.ToArray, vbNewLine)
 
         My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", rimozionedaliitems, False)
         ListBox1.Items.Remove(ListBox1.SelectedItem)
