@@ -77,19 +77,29 @@ Friend Class Session
         Return program.Join(10000)
     End Function
 
-    ' Fills and sends the sign-up window, then waits for the main window it opens.
-    Sub SignUp(password As String)
+    ' Fills and sends the sign-up window; the second box gets the password again unless verify is given.
+    Sub SendSignUp(password As String, Optional verify As String = Nothing)
         Ui(Sub()
                My.Forms.Form2.TextBox1.Text = password
-               My.Forms.Form2.TextBox2.Text = password
+               My.Forms.Form2.TextBox2.Text = If(verify, password)
            End Sub)
         Click(Function() My.Forms.Form2.Button1)
+    End Sub
+
+    ' Signs up, then waits for the main window that it opens.
+    Sub SignUp(password As String)
+        SendSignUp(password)
         WaitFor(Function() My.Forms.Form3.Visible)
     End Sub
 
-    Sub LogIn(password As String)
+    ' Types the password into the login window and clicks one of its buttons.
+    Sub UsePassword(password As String, button As Func(Of Button))
         Ui(Sub() My.Forms.Form1.TextBox1.Text = password)
-        Click(Function() My.Forms.Form1.Button1)
+        Click(button)
+    End Sub
+
+    Sub LogIn(password As String)
+        UsePassword(password, Function() My.Forms.Form1.Button1)
     End Sub
 
     ' Signs up on a first start, then ends the program from the main window.

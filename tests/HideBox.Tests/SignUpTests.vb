@@ -29,19 +29,11 @@ Public Class SignUpTests
         Session.NewFolder()
         Using program As New Session()
             program.WaitFor(Function() My.Forms.Form2.Visible)
-            program.Click(Function() My.Forms.Form2.Button1)
+            program.SendSignUp("")
             Assert.Equal("Please write a password", program.Message())
-            program.Ui(Sub()
-                           My.Forms.Form2.TextBox1.Text = "secret"
-                           My.Forms.Form2.TextBox2.Text = "secreT"
-                       End Sub)
-            program.Click(Function() My.Forms.Form2.Button1)
+            program.SendSignUp("secret", "secreT")
             Assert.Equal("The passwords don't match", program.Message())
-            program.Ui(Sub()
-                           My.Forms.Form2.TextBox1.Text = "secret1"
-                           My.Forms.Form2.TextBox2.Text = "secret1"
-                       End Sub)
-            program.Click(Function() My.Forms.Form2.Button1)
+            program.SendSignUp("secret1")
             Assert.Equal("The password can contain only letters", program.Message())
             Threading.Thread.Sleep(500)
             Assert.False(Directory.Exists("C:\hidebox"))
