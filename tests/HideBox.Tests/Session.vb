@@ -56,7 +56,7 @@ Friend Class Session
         Loop
     End Sub
 
-    ' Closes the MsgBox that is open and returns its text.
+    ' Closes the MsgBox that is open and returns its text, which Mono's message box form keeps in msgbox_text.
     Function Message() As String
         Dim text As String = Nothing
         WaitFor(Function()
