@@ -19,8 +19,14 @@ Public Class Form3
         Else
             ' The list entry and the lookup file both use only the last path segment, e.g.
             ' "D:\Photos\Trip" gives "Trip" and "C:\Westeros\Trip.txt", which holds the full path
-            ' for making the folder visible later.
+            ' for making the folder visible later. A name already taken gets a number, "Trip (2)",
+            ' so that each folder keeps a lookup file of its own.
             Dim folder As String = My.Computer.FileSystem.GetName(TextBox1.Text)
+            Dim numero As Integer = 1
+            Do While My.Computer.FileSystem.FileExists("C:\Westeros\" & folder & ".txt")
+                numero += 1
+                folder = My.Computer.FileSystem.GetName(TextBox1.Text) & " (" & numero & ")"
+            Loop
             ListBox1.Items.Add(folder)
 
             Dim folderinfo As New DirectoryInfo(TextBox1.Text)
@@ -32,10 +38,10 @@ Public Class Form3
             ' Only the first name is written without a leading newline, so the file stays one name per
             ' line, matching the Split in Form3_Load.
             If Not My.Computer.FileSystem.FileExists("C:\hidebox\items\items.txt") Then
-                Dim itemforfirst As String = My.Computer.FileSystem.GetName(TextBox1.Text)
+                Dim itemforfirst As String = folder
                 My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", itemforfirst, False)
             Else
-                Dim itemforlast As String = My.Computer.FileSystem.GetName(TextBox1.Text)
+                Dim itemforlast As String = folder
                 My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", vbNewLine & itemforlast, True)
             End If
         End If
@@ -80,18 +86,10 @@ Public Class Form3
 
                 Dim splittedread = Split(My.Computer.FileSystem.ReadAllText("C:\hidebox\items\items.txt"), vbNewLine)
                 ListBox1.Items.AddRange(splittedread)
-                ' Each Remove drops only the first empty entry, so at most ten blank lines are
-                ' cleared.
-                ListBox1.Items.Remove("")
-                ListBox1.Items.Remove("")
-                ListBox1.Items.Remove("")
-                ListBox1.Items.Remove("")
-                ListBox1.Items.Remove("")
-                ListBox1.Items.Remove("")
-                ListBox1.Items.Remove("")
-                ListBox1.Items.Remove("")
-                ListBox1.Items.Remove("")
-                ListBox1.Items.Remove("")
+                ' Each Remove drops only the first empty entry, so it runs until no blank line is left.
+                Do While ListBox1.Items.Contains("")
+                    ListBox1.Items.Remove("")
+                Loop
             End If
         Else
             My.Computer.FileSystem.CreateDirectory("C:\hidebox\items")

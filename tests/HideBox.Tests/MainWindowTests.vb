@@ -15,8 +15,11 @@ Public Class MainWindowTests
 
     <Fact>
     Sub HidingListsTheFolderAndKeepsItsPath()
-        Dim trip = Path.Combine(Session.NewFolder(), "Trip")
+        Dim folder = Session.NewFolder()
+        Dim trip = Path.Combine(folder, "Trip")
+        Dim otherTrip = Path.Combine(folder, "Other", "Trip")
         Directory.CreateDirectory(trip)
+        Directory.CreateDirectory(otherTrip)
         Session.FirstStart("secret", Sub(program)
                                          program.Click(Function() My.Forms.Form3.Button2)
                                          Assert.Equal("You must select a folder", program.Message())
@@ -26,6 +29,11 @@ Public Class MainWindowTests
                                          Assert.Equal(New Object() {"Trip"}, Listed(program))
                                          Assert.Equal(trip, File.ReadAllText("C:\Westeros\Trip.txt"))
                                          Assert.Equal("Trip", File.ReadAllText("C:\hidebox\items\items.txt"))
+                                         Hide(program, otherTrip)
+                                         Assert.Equal(New Object() {"Trip", "Trip (2)"}, Listed(program))
+                                         Assert.Equal(trip, File.ReadAllText("C:\Westeros\Trip.txt"))
+                                         Assert.Equal(otherTrip, File.ReadAllText("C:\Westeros\Trip (2).txt"))
+                                         Assert.Equal("Trip" & vbNewLine & "Trip (2)", File.ReadAllText("C:\hidebox\items\items.txt"))
                                      End Sub)
     End Sub
 
