@@ -11,6 +11,7 @@ Friend Class Session
     Implements IDisposable
 
     Private pump As Control
+    Private failure As Exception
     Private ReadOnly program As Thread
 
     ' A fresh, empty working folder for a test: the program's C:\ paths become file names in it.
@@ -24,15 +25,21 @@ Friend Class Session
     Sub New()
         Dim ready As New ManualResetEvent(False)
         program = New Thread(Sub()
-                                 pump = New Control()
-                                 pump.CreateControl()
+                                 Try
+                                     pump = New Control()
+                                     pump.CreateControl()
+                                 Catch ex As Exception
+                                     failure = ex
+                                 End Try
                                  ready.Set()
-                                 My.Application.Run(New String() {})
+                                 If failure Is Nothing Then My.Application.Run(New String() {})
                              End Sub)
         program.IsBackground = True
         program.SetApartmentState(ApartmentState.STA)
         program.Start()
         ready.WaitOne()
+        ' The test host swallows an exception on another thread: without this the test would wait forever.
+        If failure IsNot Nothing Then Throw New InvalidOperationException("The program's thread did not start", failure)
     End Sub
 
     Function Ui(Of T)(read As Func(Of T)) As T
@@ -72,9 +79,10 @@ Friend Class Session
         Return text
     End Function
 
-    ' True once the program has closed its main form and ended.
+    ' True once the program has closed its main form and ended. Mono can drop the quit message that a closed
+    ' main form posts, when its window is gone first, and its message loop then idles on: the closed form counts.
     Function Ended() As Boolean
-        Return program.Join(10000)
+        Return program.Join(10000) OrElse Ui(Function() My.Application.ApplicationContext.MainForm.IsDisposed)
     End Function
 
     ' Fills and sends the sign-up window; the second box gets the password again unless verify is given.
