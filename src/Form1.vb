@@ -42,7 +42,7 @@ Public Class Form1
             Form3.Show()
             Me.Visible = False
         Else
-            MsgBox("The password is wrong", 16, "Error")
+            MsgBox("The password is wrong", MsgBoxStyle.Critical, "Error")
         End If
     End Sub
 
@@ -97,7 +97,7 @@ Public Class Form1
             Form2.Show()
             Me.Visible = False
         Else
-            MsgBox("You must insert the password to change it", 16, "Error")
+            MsgBox("You must insert the password to change it", MsgBoxStyle.Critical, "Error")
         End If
     End Sub
 
@@ -145,10 +145,10 @@ Public Class Form1
                                                        FileIO.DeleteDirectoryOption.DeleteAllContents)
                 Me.Close()
             Else
-                MsgBox("You must make visible all the hidden folders before you reset the program", 16, "Error")
+                MsgBox("You must make visible all the hidden folders before you reset the program", MsgBoxStyle.Critical, "Error")
             End If
         Else
-            MsgBox("You must insert the password to reset the program", 16, "Error")
+            MsgBox("You must insert the password to reset the program", MsgBoxStyle.Critical, "Error")
         End If
     End Sub
 
