@@ -38,11 +38,9 @@ Public Class Form3
             ' Only the first name is written without a leading newline, so the file stays one name per
             ' line, matching the Split in Form3_Load.
             If Not My.Computer.FileSystem.FileExists("C:\hidebox\items\items.txt") Then
-                Dim itemforfirst As String = folder
-                My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", itemforfirst, False)
+                My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", folder, False)
             Else
-                Dim itemforlast As String = folder
-                My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", vbNewLine & itemforlast, True)
+                My.Computer.FileSystem.WriteAllText("C:\hidebox\items\items.txt", vbNewLine & folder, True)
             End If
         End If
 
@@ -93,8 +91,8 @@ Public Class Form3
             End If
         Else
             My.Computer.FileSystem.CreateDirectory("C:\hidebox\items")
-            Dim itsepufhide As New DirectoryInfo("C:\hidebox\items")
-            itsepufhide.Attributes = FileAttributes.Hidden
+            Dim itemsfolder As New DirectoryInfo("C:\hidebox\items")
+            itemsfolder.Attributes = FileAttributes.Hidden
         End If
 
         ' Button2 writes into this folder, so it must exist before any folder is hidden.
