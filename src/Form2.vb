@@ -1,8 +1,8 @@
 Public Class Form2
     Dim testo, prima, dopo As String
-    Dim alfa As Integer
-    Dim beta As String
-    Dim delta As String
+    Dim ticks As Integer
+    Dim salt As String
+    Dim digit As String
     Private Sub Form2_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Form1.Close()
     End Sub
@@ -34,9 +34,9 @@ Public Class Form2
                     MsgBox("The password can contain only letters", MsgBoxStyle.Critical, "Error")
 
                 Else
-                    alfa = 0
-                    beta = ""
-                    testo = Replace(testo, beta, "")
+                    ticks = 0
+                    salt = ""
+                    testo = Replace(testo, salt, "")
                     Timer1.Enabled = True
                     Label3.Visible = True
                     Button1.Enabled = False
@@ -54,17 +54,17 @@ Public Class Form2
 
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
 
-        If alfa = 100 Then
-            beta = Replace(beta, "0", "\")
-            beta = Replace(beta, "1", "%")
-            beta = Replace(beta, "2", ">")
-            beta = Replace(beta, "3", "<")
-            beta = Replace(beta, "4", "_")
-            beta = Replace(beta, "5", "-")
-            beta = Replace(beta, "6", "°")
-            beta = Replace(beta, "7", "[")
-            beta = Replace(beta, "8", "#")
-            beta = Replace(beta, "9", "@")
+        If ticks = 100 Then
+            salt = Replace(salt, "0", "\")
+            salt = Replace(salt, "1", "%")
+            salt = Replace(salt, "2", ">")
+            salt = Replace(salt, "3", "<")
+            salt = Replace(salt, "4", "_")
+            salt = Replace(salt, "5", "-")
+            salt = Replace(salt, "6", "°")
+            salt = Replace(salt, "7", "[")
+            salt = Replace(salt, "8", "#")
+            salt = Replace(salt, "9", "@")
 
 
 
@@ -96,12 +96,12 @@ Public Class Form2
             testo = Replace(testo, "k", "@")
             testo = Replace(testo, "j", "#")
 
-            testo = prima & beta & testo & dopo
+            testo = prima & salt & testo & dopo
             My.Computer.FileSystem.CreateDirectory("C:\hidebox")
             My.Computer.FileSystem.CreateDirectory("C:\hidebox\braavos")
             My.Computer.FileSystem.CreateDirectory("C:\hidebox\tyrion")
             My.Computer.FileSystem.WriteAllText("C:\hidebox\braavos\braavos.txt", testo, False)
-            My.Computer.FileSystem.WriteAllText("C:\hidebox\tyrion\tyrion.txt", beta, False)
+            My.Computer.FileSystem.WriteAllText("C:\hidebox\tyrion\tyrion.txt", salt, False)
             My.Computer.FileSystem.WriteAllText("C:\hidebox\Hello.txt", "Hi and thank you for downloading HideBox, visit my site (http://www.author-site.example). Enjoy the program!", False)
             Dim folderChiusa As New System.IO.DirectoryInfo("C:\hidebox\braavos")
             folderChiusa.Attributes = IO.FileAttributes.Hidden
@@ -117,9 +117,9 @@ Public Class Form2
 
             Dim Generatore As New Random
             Randomize()
-            delta = Generatore.Next(1, 9)
-            beta = beta & delta
-            alfa = alfa + 1
+            digit = Generatore.Next(1, 9)
+            salt = salt & digit
+            ticks = ticks + 1
         End If
     End Sub
 End Class
